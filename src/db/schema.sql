@@ -15,7 +15,7 @@ CREATE TABLE doctor (
     docname       varchar(100) NOT NULL,
     mh_code       varchar(20)  NOT NULL REFERENCES multi_hospital (mh_code),
     active        char(1)      NOT NULL DEFAULT 'Y',
-    doc_profile   text,
+    doc_profile   varchar(4000),
     doc_imagepath varchar(200)
 );
 
