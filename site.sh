@@ -3,7 +3,7 @@
 # server and nginx, which serves the page and, under /ftp/, the FTP server's folder.
 #   ./site.sh test    installs what is needed, builds, starts the site, runs the tests, stops it
 #   ./site.sh start   builds and starts the site (creating the database where it is missing)
-#   ./site.sh stop    stops it
+#   ./site.sh stop    stops it, PostgreSQL too
 set -euo pipefail
 root=$(cd "$(dirname "$0")" && pwd)
 run=$root/run
@@ -77,7 +77,7 @@ stop() {
         [ -f "$run/$name.pid" ] && kill "$(cat "$run/$name.pid")" 2>/dev/null || true
         rm -f "$run/$name.pid"
     done
-    return 0
+    pg_ctlcluster 15 main stop 2>/dev/null || true
 }
 
 case "${1:-}" in
