@@ -248,7 +248,7 @@ Partial Public Class PP_DrProfile
             End If
 
             If _genFun.FtpCreateFolder(imgname, _ftpUserName, _ftpPassword, _folderName) Then
-                newfilename = docode & "_" & DateTime.Now.ToString("ddMMyyyyhhmmss")
+                newfilename = docode & "_" & DateTime.Now.ToString("ddMMyyyyHHmmssfff")
                 If bin IsNot Stream.Null Or Not IsNothing(bin) Then
                     Dim tempfolder As String = System.Web.HttpContext.Current.Server.MapPath(".") + "/../Documents/Temp/"
 
@@ -265,6 +265,8 @@ Partial Public Class PP_DrProfile
                         Dim _fReturn As Boolean = New PortalUserBLL().UpdateProfile(docode, profile, _imagename)
                         If CBool(_fReturn) Then
                             _dictionaryMessage.Add("Flag", "Success")
+                        Else
+                            _dictionaryMessage.Add("Flag", "Failure")
                         End If
                         Return _dictionaryMessage
                     Else
@@ -272,6 +274,8 @@ Partial Public Class PP_DrProfile
                         Return _dictionaryMessage
                     End If
                 End If
+            Else
+                _dictionaryMessage.Add("Flag", "Failure")
             End If
 
 
@@ -298,6 +302,9 @@ Partial Public Class PP_DrProfile
             loadprofile(cmbDoctor.SelectedValue)
         End If
         Dim tempfolder As String = Server.MapPath(".") + "/../Documents/Temp/"
+        If Not System.IO.Directory.Exists(tempfolder) Then
+            System.IO.Directory.CreateDirectory(tempfolder)
+        End If
         Dim files() As String = Directory.GetFiles(tempfolder)
         Dim tempFile As String
         For Each tempFile In files

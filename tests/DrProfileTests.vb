@@ -98,7 +98,7 @@ Public Class DrProfileTests
         Assert.DoesNotContain("id=""divFiledialog""", page.Html)
         Assert.Equal("Data Updated Successfully", page.Message)
         Assert.Equal("General practitioner", page.Field("txtprofile"))
-        Assert.Matches("^http://127\.0\.0\.1:8080/ftp/+PatientDocs/+PPImages/D101_\d{14}\.png$", page.ImageUrl)
+        Assert.Matches("^http://127\.0\.0\.1:8080/ftp/+PatientDocs/+PPImages/D101_\d{17}\.png$", page.ImageUrl)
         Assert.Equal(Photo, PageSession.Client.GetByteArrayAsync(page.ImageUrl).Result)
     End Sub
 
