@@ -302,9 +302,7 @@ Partial Public Class PP_DrProfile
             loadprofile(cmbDoctor.SelectedValue)
         End If
         Dim tempfolder As String = Server.MapPath(".") + "/../Documents/Temp/"
-        If Not System.IO.Directory.Exists(tempfolder) Then
-            System.IO.Directory.CreateDirectory(tempfolder)
-        End If
+        Directory.CreateDirectory(tempfolder)
         Dim files() As String = Directory.GetFiles(tempfolder)
         Dim tempFile As String
         For Each tempFile In files
