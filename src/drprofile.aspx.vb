@@ -27,7 +27,6 @@ Partial Public Class PP_DrProfile
                 Me.ViewState("sFileTypes") = sAllowedTypes.ToUpper()
             End If
         Catch ex As Exception
-            Dim _genFun As New GenFunction
             _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name.ToString & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
         End Try
     End Sub
@@ -263,7 +262,7 @@ Partial Public Class PP_DrProfile
                         '****************************Update Image*****************************
                         Dim _imagename As String = newfilename & "." & ext
                         Dim _fReturn As Boolean = New PortalUserBLL().UpdateProfile(docode, profile, _imagename)
-                        If CBool(_fReturn) Then
+                        If _fReturn Then
                             _dictionaryMessage.Add("Flag", "Success")
                         Else
                             _dictionaryMessage.Add("Flag", "Failure")
