@@ -200,7 +200,7 @@ Partial Public Class PP_DrProfile
         Dim fStream As FileStream
         Dim newfilename As String
         Dim sentPath As String
-        Dim imgname As String = ""
+        Dim _ftpImagePath As String = ""
         Dim _ftpUserName As String = ""
         Dim _ftpPassword As String = ""
         Dim _folderName As String = ""
@@ -212,12 +212,12 @@ Partial Public Class PP_DrProfile
             Dim _hospSettings As New Cylaza.Sysatro.CAS.Core.HospitalSettingsDto
 
             _hospSettings = _hospSettingsBll.GetHospitalSettings()
-            imgname = _hospSettings.FtpImagePath
+            _ftpImagePath = _hospSettings.FtpImagePath
             _ftpUserName = _hospSettings.FtpUserName
             _ftpPassword = _hospSettings.FtpPassword
 
-            If imgname = "" Then
-                imgname = _hospSettings.FtpImagePath
+            If _ftpImagePath = "" Then
+                _ftpImagePath = _hospSettings.FtpImagePath
                 _ftpUserName = _hospSettings.FtpUserName
                 _ftpPassword = _hospSettings.FtpPassword
             End If
@@ -234,7 +234,7 @@ Partial Public Class PP_DrProfile
             End If
 
             _folderName = _virtualFolder & "/PPImages/"
-            imgname = imgname.TrimEnd("/")
+            _ftpImagePath = _ftpImagePath.TrimEnd("/")
 
             If Not IsPlainFileNamePart(docode) OrElse Not IsPlainFileNamePart(ext) Then
                 _dictionaryMessage.Add("Flag", "Failure")
@@ -246,7 +246,7 @@ Partial Public Class PP_DrProfile
                 Return _dictionaryMessage
             End If
 
-            If _genFun.FtpCreateFolder(imgname, _ftpUserName, _ftpPassword, _folderName) Then
+            If _genFun.FtpCreateFolder(_ftpImagePath, _ftpUserName, _ftpPassword, _folderName) Then
                 newfilename = docode & "_" & DateTime.Now.ToString("ddMMyyyyHHmmssfff")
                 If bin IsNot Stream.Null Or Not IsNothing(bin) Then
                     Dim tempfolder As String = System.Web.HttpContext.Current.Server.MapPath(".") + "/../Documents/Temp/"
@@ -257,7 +257,7 @@ Partial Public Class PP_DrProfile
                     fStream = New FileStream(tempfolder & newfilename & "." & ext, FileMode.CreateNew, FileAccess.ReadWrite)
                     fStream.Write(binaryData, 0, binaryData.Length)
                     fStream.Dispose()
-                    sentPath = imgname & "/" & _folderName & "/" & newfilename & "." & ext
+                    sentPath = _ftpImagePath & "/" & _folderName & "/" & newfilename & "." & ext
                     If _genFun.FtpUploadFile(binaryData, sentPath, _ftpUserName, _ftpPassword) Then
                         '****************************Update Image*****************************
                         Dim _imagename As String = newfilename & "." & ext
