@@ -1,4 +1,4 @@
-' The page's jobs, run against the site that ./site.sh starts, with the seeded database.
+' What the page does, tried against the site that ./site.sh starts, with the seeded database.
 Public Class DrProfileTests
     Private Shared ReadOnly Photo As Byte() = Guid.NewGuid().ToByteArray()
 
